@@ -1,0 +1,60 @@
+' J2, J3: the time-sync dialog's two server buttons
+Public Class TimeSyncTests
+
+    Private Shared Function ShownDialog() As MultiClickApp.TimeSyncDialog
+        Dim dlg As New MultiClickApp.TimeSyncDialog()
+        dlg.Show()
+        Return dlg
+    End Function
+
+    ' With the NTP stand-in answering for both names, as run.sh starts it
+    <Theory>
+    <InlineData("BtnJpn1", "日本標準時")>
+    <InlineData("BtnWin1", "Windows")>
+    Public Sub AServerButtonHandsTheJapaneseTimeToThePcClockShowsTheInformationBoxAndCloses(button As String, server As String)
+        Dim clock As New IO.StringWriter()
+        Dim out = Console.Out
+        Dim box As String
+        Console.SetOut(clock)
+        Try
+            Using dlg = ShownDialog()
+                box = AnswerMessageBox(Sub() Ctl(Of Button)(dlg, button).PerformClick())
+                Assert.True(dlg.IsDisposed)
+            End Using
+        Finally
+            Console.SetOut(out)
+        End Try
+        Assert.Equal("■ 時刻同期 ■|" & server & " の時刻サーバーと同期し、現在のPC時刻は正確です。", box)
+        Dim m = Regex.Match(clock.ToString(), "time set to (\S+)\s+PC clock: date set to (\S+)")
+        Dim given = Date.ParseExact(m.Groups(2).Value & " " & m.Groups(1).Value, "yyyy/MM/dd HH:mm:ss", Nothing)
+        Dim jst = Date.UtcNow.AddHours(9)
+        Assert.InRange(given, jst.AddSeconds(-10), jst)
+    End Sub
+
+    <Fact, Trait("Category", "NoNtpServer")>
+    Public Sub WithNoServerAnsweringTheErrorBoxShowsTheErrorAndTheDialogStaysOpen()
+        Using dlg = ShownDialog()
+            Dim box = AnswerMessageBox(Sub() Ctl(Of Button)(dlg, "BtnJpn1").PerformClick())
+            Assert.Matches("(?s)^■ 時刻同期エラー ■\|サーバーとの時刻同期で、エラーがありました。.*エラー内容\(-?\d+\)： \S", box)
+            Assert.True(dlg.Visible)
+        End Using
+    End Sub
+
+    <Fact, Trait("Category", "NoNtpServer")>
+    Public Sub AReplyWhoseOriginateStampIsNotTheRequestsIsAnError()
+        Using server As New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Loopback, 123)), dlg = ShownDialog()
+            server.Client.ReceiveTimeout = 10000
+            Dim echo = Threading.Tasks.Task.Run(
+                Sub()
+                    Dim client As Net.IPEndPoint = Nothing
+                    Dim request = server.Receive(client)
+                    server.Send(request, request.Length, client) ' the request itself: its originate stamp is empty
+                End Sub)
+            Dim box = AnswerMessageBox(Sub() Ctl(Of Button)(dlg, "BtnWin1").PerformClick())
+            echo.Wait()
+            Assert.Contains("サーバーからの応答が要求と一致しません。", box)
+            Assert.True(dlg.Visible)
+        End Using
+    End Sub
+
+End Class

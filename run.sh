@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Installs what is missing, builds, then runs every test or starts one part, under Xvfb where no display is given:
+# Installs what is missing, builds, then runs every test or starts one part, under a new Xvfb where no display is given:
 #   bash run.sh test
 #   bash run.sh MultiClickApp mcb5   |   bash run.sh MultiClickPad mcb5   |   bash run.sh AppClickCounter
 set -euo pipefail
@@ -17,16 +17,18 @@ fi
 started=""
 trap 'kill $started 2>/dev/null || true' EXIT
 if [ -z "${DISPLAY:-}" ]; then
-  export DISPLAY=:99
-  if [ ! -e /tmp/.X11-unix/X99 ]; then
-    Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & started="$started $!"
-    sleep 1
-  fi
+  number=$(mktemp)
+  Xvfb -displayfd 3 -screen 0 1280x1024x24 3>"$number" >/dev/null 2>&1 & started="$started $!"
+  for _ in $(seq 50); do [ -s "$number" ] && break; sleep 0.2; done
+  export DISPLAY=":$(cat "$number")"
 fi
 
-# The NTP stand-in, for the two server names that the time sync asks
-ntp_stub() {
+# The two server names that the time sync asks point at this machine, where the NTP stand-in answers
+ntp_hosts() {
   grep -q "ntp.nict.jp" /etc/hosts || echo "127.0.0.1 ntp.nict.jp time.windows.com" >> /etc/hosts
+}
+ntp_stub() {
+  ntp_hosts
   python3 stubs/ntp_server.py & started="$started $!"
   sleep 1
 }
@@ -35,7 +37,7 @@ part=${1:-}
 case "$part" in
   test)
     dotnet build tests -nologo -v q
-    grep -q "ntp.nict.jp" /etc/hosts || echo "127.0.0.1 ntp.nict.jp time.windows.com" >> /etc/hosts
+    ntp_hosts
     dotnet test tests --no-build --filter "Category=NoNtpServer"   # the sync failures, with no server answering
     ntp_stub
     dotnet test tests --no-build --filter "Category!=NoNtpServer"

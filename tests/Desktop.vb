@@ -26,30 +26,6 @@ Module Desktop
         Return True
     End Function
 
-    ' The X window of that name as {id, width, height, x, y}; Nothing when there is none
-    Public Function FindWindow(name As String) As Integer()
-        Dim m = Regex.Match(Run("xwininfo", "-root -tree"), "(0x[0-9a-f]+) """ & Regex.Escape(name) & """: \(.*?\)\s+(\d+)x(\d+)\+(-?\d+)\+(-?\d+)")
-        If Not m.Success Then Return Nothing
-        Return Enumerable.Range(1, 5).Select(Function(i) Convert.ToInt32(m.Groups(i).Value, If(i = 1, 16, 10))).ToArray()
-    End Function
-
-    ' Whether the window of that name stands in the middle of the screen
-    Public Function ShownCentred(name As String) As Boolean
-        Dim w = FindWindow(name)
-        Dim screen = Run("xdotool", "getdisplaygeometry").Split(" "c).Select(AddressOf Integer.Parse).ToArray()
-        Return w IsNot Nothing AndAlso Math.Abs(w(3) + w(1) \ 2 - screen(0) \ 2) <= 30 AndAlso Math.Abs(w(4) + w(2) \ 2 - screen(1) \ 2) <= 30
-    End Function
-
-    ' Clicks the window of that name until the program ends: a click that comes before it is ready is lost
-    Public Function ClickUntilExit(app As Process, name As String) As Boolean
-        For i = 1 To 10
-            Dim w = FindWindow(name)
-            If w IsNot Nothing Then Run("xdotool", "mousemove --window " & w(0) & " 10 10 click 1")
-            If app.WaitForExit(1000) Then Return True
-        Next
-        Return False
-    End Function
-
     Public Function Ctl(Of T As Control)(frm As Form, name As String) As T
         Return CType(frm.Controls.Find(name, True).Single(), T)
     End Function
@@ -78,17 +54,45 @@ Module Desktop
 
 End Module
 
-' A part started as its README command starts it, mono Part.exe args; ended when disposed
+' A part started as its README command starts it, mono Part.exe args, and its X windows (read with
+' xwininfo, clicked with xdotool): those that were not there before it started; it is ended when disposed
 Public Class StartedApp
     Inherits Process
+
+    Private ReadOnly before As String = Run("xwininfo", "-root -tree")
 
     Public Sub New(exe As String, args As String)
         StartInfo = New ProcessStartInfo("mono", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, exe) & " " & args) With {.UseShellExecute = False}
         Start()
     End Sub
 
+    ' Its windows of that name, each as {id, width, height, x, y}
+    Public Function Windows(name As String) As Integer()()
+        Return Regex.Matches(Run("xwininfo", "-root -tree"), "(0x[0-9a-f]+) """ & Regex.Escape(name) & """: \(.*?\)\s+(\d+)x(\d+)\+(-?\d+)\+(-?\d+)").Cast(Of Match)() _
+            .Where(Function(m) Not before.Contains(m.Groups(1).Value & " ")) _
+            .Select(Function(m) Enumerable.Range(1, 5).Select(Function(i) Convert.ToInt32(m.Groups(i).Value, If(i = 1, 16, 10))).ToArray()).ToArray()
+    End Function
+
+    ' Whether its window of that name stands in the middle of the screen
+    Public Function ShownCentred(name As String) As Boolean
+        Dim screen = Run("xdotool", "getdisplaygeometry").Split(" "c).Select(AddressOf Integer.Parse).ToArray()
+        Return Windows(name).Any(Function(w) Math.Abs(w(3) + w(1) \ 2 - screen(0) \ 2) <= 30 AndAlso Math.Abs(w(4) + w(2) \ 2 - screen(1) \ 2) <= 30)
+    End Function
+
+    ' Clicks its window of that name until the program ends: a click that comes before it is ready is lost
+    Public Function ClickUntilExit(name As String) As Boolean
+        For i = 1 To 10
+            For Each w In Windows(name)
+                Run("xdotool", "mousemove --window " & w(0) & " 10 10 click 1")
+            Next
+            If WaitForExit(1000) Then Return True
+        Next
+        Return False
+    End Function
+
     Protected Overrides Sub Dispose(disposing As Boolean)
         If Not HasExited Then Kill()
+        WaitForExit() ' its windows go with it, and their ids are free for the next program's
         MyBase.Dispose(disposing)
     End Sub
 

@@ -41,14 +41,12 @@ case "$part" in
     dotnet test tests --no-build --filter "Category=NoNtpServer"   # the sync failures, with no server answering
     ntp_stub
     dotnet test tests --no-build --filter "Category!=NoNtpServer"
-    ;;
+    exit ;;
   MultiClickApp) project=001_MultiClickApp/src/MultiClickApp.vbproj ;;
   MultiClickPad) project=002_MultiClickPad/src/MultiClickPad.csproj ;;
   AppClickCounter) project=003_AppClickCounter/src/AppClickCounter.vbproj ;;
   *) echo "usage: bash run.sh test | MultiClickApp mcb5 | MultiClickPad mcb5 | AppClickCounter" >&2; exit 2 ;;
 esac
-if [ "$part" != test ]; then
-  dotnet build "$project" -nologo -v q
-  [ "$part" != MultiClickApp ] || ntp_stub
-  mono "$(dirname "$project")/bin/Debug/net48/$part.exe" "${@:2}"
-fi
+dotnet build "$project" -nologo -v q
+[ "$part" != MultiClickApp ] || ntp_stub
+mono "$(dirname "$project")/bin/Debug/net48/$part.exe" "${@:2}"

@@ -57,4 +57,24 @@ Public Class TimeSyncTests
         End Using
     End Sub
 
+    <Fact, Trait("Category", "NoNtpServer")>
+    Public Sub AServerThatDoesNotAnswerEndsInTheErrorBox()
+        Using server As New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Loopback, 123)), dlg = ShownDialog()
+            server.Client.ReceiveTimeout = 10000
+            Dim box As String = Nothing
+            Dim late = Threading.Tasks.Task.Run(
+                Sub()
+                    Dim client As Net.IPEndPoint = Nothing
+                    Dim request = server.Receive(client)
+                    WaitFor(Function() box IsNot Nothing, 20) ' the answer comes only then, to free a dialog that would wait for ever
+                    server.Send(request, request.Length, client)
+                End Sub)
+            box = AnswerMessageBox(Sub() Ctl(Of Button)(dlg, "BtnJpn1").PerformClick())
+            late.Wait()
+            Assert.Matches("^■ 時刻同期エラー ■\|", box)
+            Assert.DoesNotContain("サーバーからの応答が要求と一致しません。", box)
+            Assert.True(dlg.Visible)
+        End Using
+    End Sub
+
 End Class

@@ -166,11 +166,12 @@ Public Class TimeSyncDialog
 
 
         '　時刻同期処理
+        Dim s As System.Net.Sockets.UdpClient = Nothing
         Try
             '　日時を取得
-            Dim s As System.Net.Sockets.UdpClient = Nothing
             Dim ep As New System.Net.IPEndPoint(System.Net.IPAddress.Any, 0)
             s = New System.Net.Sockets.UdpClient(ep)
+            s.Client.ReceiveTimeout = 5000
             s.Connect(qSvrNam, 123)
 
             Dim ReadBuf(47) As Byte
@@ -223,6 +224,8 @@ Public Class TimeSyncDialog
             End With
             GoTo xO_Exit
 
+        Finally
+            If s IsNot Nothing Then s.Close()
         End Try
 
         nRetVal = z1True

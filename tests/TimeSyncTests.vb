@@ -40,39 +40,26 @@ Public Class TimeSyncTests
         End Using
     End Sub
 
-    <Fact, Trait("Category", "NoNtpServer")>
-    Public Sub AReplyWhoseOriginateStampIsNotTheRequestsIsAnError()
+    ' A server on this machine sends the request itself back: at once, and its originate stamp (empty) is
+    ' the error, or only after the box, and the dialog has to give up waiting for it first
+    <Theory, Trait("Category", "NoNtpServer")>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub AReplyThatIsNotTheRequestsOrThatDoesNotComeEndsInTheErrorBox(late As Boolean)
         Using server As New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Loopback, 123)), dlg = ShownDialog()
             server.Client.ReceiveTimeout = 10000
+            Dim box As String = Nothing
             Dim echo = Threading.Tasks.Task.Run(
                 Sub()
                     Dim client As Net.IPEndPoint = Nothing
                     Dim request = server.Receive(client)
-                    server.Send(request, request.Length, client) ' the request itself: its originate stamp is empty
-                End Sub)
-            Dim box = AnswerMessageBox(Sub() Ctl(Of Button)(dlg, "BtnWin1").PerformClick())
-            echo.Wait()
-            Assert.Contains("サーバーからの応答が要求と一致しません。", box)
-            Assert.True(dlg.Visible)
-        End Using
-    End Sub
-
-    <Fact, Trait("Category", "NoNtpServer")>
-    Public Sub AServerThatDoesNotAnswerEndsInTheErrorBox()
-        Using server As New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Loopback, 123)), dlg = ShownDialog()
-            server.Client.ReceiveTimeout = 10000
-            Dim box As String = Nothing
-            Dim late = Threading.Tasks.Task.Run(
-                Sub()
-                    Dim client As Net.IPEndPoint = Nothing
-                    Dim request = server.Receive(client)
-                    WaitFor(Function() box IsNot Nothing, 20) ' the answer comes only then, to free a dialog that would wait for ever
+                    If late Then WaitFor(Function() box IsNot Nothing, 20) ' frees a dialog that would wait for ever
                     server.Send(request, request.Length, client)
                 End Sub)
             box = AnswerMessageBox(Sub() Ctl(Of Button)(dlg, "BtnJpn1").PerformClick())
-            late.Wait()
+            echo.Wait()
             Assert.Matches("^■ 時刻同期エラー ■\|", box)
-            Assert.DoesNotContain("サーバーからの応答が要求と一致しません。", box)
+            Assert.Equal(Not late, box.Contains("サーバーからの応答が要求と一致しません。"))
             Assert.True(dlg.Visible)
         End Using
     End Sub

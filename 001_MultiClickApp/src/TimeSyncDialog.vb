@@ -9,7 +9,7 @@ Public Class TimeSyncDialog
         '---------------------------------------------
 
         'フォームを非表示にする
-        FormUtility.a_FrmHid(Me, True)
+        FormHelper.a_FrmHid(Me, True)
 
         'フォーム属性の設定値
         aTme_Prp()
@@ -27,7 +27,7 @@ Public Class TimeSyncDialog
 
 
         'ウインドウセンタリング処理--------------------
-        FormUtility.a_FrmCtr(Me, False)
+        FormHelper.a_FrmCtr(Me, False)
 
 
         'マウスカーソルを元に戻す----------------------
@@ -113,12 +113,12 @@ Public Class TimeSyncDialog
 
 
                 'メッセージ文
-                FormUtility.q0Msg = qSvrNam & " の時刻サーバーと同期し、現在のPC時刻は正確です。"
+                FormHelper.q0Msg = qSvrNam & " の時刻サーバーと同期し、現在のPC時刻は正確です。"
 
                 'メッセージタイトル
-                FormUtility.q0Ttl = "■ 時刻同期 ■"
+                FormHelper.q0Ttl = "■ 時刻同期 ■"
                 '情報メッセージ
-                FormUtility.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(1, FormUtility.q0Msg, FormUtility.q0Ttl, 30, True)
+                FormHelper.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(1, FormHelper.q0Msg, FormHelper.q0Ttl, 30, True)
 
 
                 'フォームを閉じる
@@ -128,12 +128,12 @@ Public Class TimeSyncDialog
                 'サーバーと時刻同期失敗時
 
                 'メッセージ文
-                FormUtility.q0Msg = "サーバーとの時刻同期で、エラーがありました。" & vbCrLf & vbCrLf & "　＜ご不便をおかけして申し訳ございません＞" & vbCrLf & vbCrLf & "エラー内容(" & nErrNum.ToString & ")： " & qErrDsc
+                FormHelper.q0Msg = "サーバーとの時刻同期で、エラーがありました。" & vbCrLf & vbCrLf & "　＜ご不便をおかけして申し訳ございません＞" & vbCrLf & vbCrLf & "エラー内容(" & nErrNum.ToString & ")： " & qErrDsc
 
                 'メッセージタイトル
-                FormUtility.q0Ttl = "■ 時刻同期エラー ■"
+                FormHelper.q0Ttl = "■ 時刻同期エラー ■"
                 'エラーメッセージ
-                FormUtility.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, FormUtility.q0Msg, FormUtility.q0Ttl, 30, True)
+                FormHelper.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, FormHelper.q0Msg, FormHelper.q0Ttl, 30, True)
 
         End Select
 

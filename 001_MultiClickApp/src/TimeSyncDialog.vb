@@ -146,7 +146,7 @@ Public Class TimeSyncDialog
         '---------------------------------------------
         Const z1True As Boolean = True
         Const z1False As Boolean = False
-        Dim nRetVal As Boolean = z1False 'サーバーと時刻同期 戻り値
+        Dim bRetVal As Boolean = z1False 'サーバーと時刻同期 戻り値
         Dim nDay As Long
         Dim nHour As Long, nMin As Long
         Dim nTmpSec As Long
@@ -174,32 +174,32 @@ Public Class TimeSyncDialog
             s.Client.ReceiveTimeout = 5000
             s.Connect(qSvrNam, 123)
 
-            Dim ReadBuf(47) As Byte
+            Dim SendBuf(47) As Byte
 
             'データを要求する
-            ReadBuf(0) = 11
+            SendBuf(0) = 11
             Dim nTxStamp(7) As Byte
             Using rng As New System.Security.Cryptography.RNGCryptoServiceProvider()
                 rng.GetBytes(nTxStamp)
             End Using
-            Array.Copy(nTxStamp, 0, ReadBuf, 40, 8)
-            s.Send(ReadBuf, ReadBuf.GetLength(0))
+            Array.Copy(nTxStamp, 0, SendBuf, 40, 8)
+            s.Send(SendBuf, SendBuf.GetLength(0))
 
             'サーバからのデータを受信する
-            Dim su As Byte() = s.Receive(ep)
+            Dim RecvBuf As Byte() = s.Receive(ep)
 
             '応答の長さと要求の送信時刻（Originate Timestamp）を確認する
-            If su Is Nothing OrElse su.Length < 48 Then
+            If RecvBuf Is Nothing OrElse RecvBuf.Length < 48 Then
                 Throw New System.IO.InvalidDataException("サーバーからの応答の長さが不正です。")
             End If
             For i As Integer = 0 To 7
-                If su(24 + i) <> ReadBuf(40 + i) Then
+                If RecvBuf(24 + i) <> SendBuf(40 + i) Then
                     Throw New System.IO.InvalidDataException("サーバーからの応答が要求と一致しません。")
                 End If
             Next
 
             '1900/1/1 00:00:00 からの経過秒数を取り出す
-            Dim nNtpSec As Long = su(40) * 2 ^ 24 + su(41) * 2 ^ 16 + su(42) * 2 ^ 8 + su(43)
+            Dim nNtpSec As Long = RecvBuf(40) * 2 ^ 24 + RecvBuf(41) * 2 ^ 16 + RecvBuf(42) * 2 ^ 8 + RecvBuf(43)
 
             nDay = nNtpSec \ 86400 : nTmpSec = nNtpSec Mod 86400
             nHour = nTmpSec \ 3600 : nTmpSec = nTmpSec Mod 3600
@@ -228,7 +228,7 @@ Public Class TimeSyncDialog
             If s IsNot Nothing Then s.Close()
         End Try
 
-        nRetVal = z1True
+        bRetVal = z1True
 
 xO_Exit:
 
@@ -237,7 +237,7 @@ xO_Exit:
 
 
         '戻り値
-        bTme_Sme = nRetVal
+        bTme_Sme = bRetVal
 
     End Function
 

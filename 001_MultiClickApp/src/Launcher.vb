@@ -7,20 +7,20 @@ Module Launcher
  <STAThread()>
  Sub Main()
 
-  Dim isl As Boolean = False
+  Dim bFlg As Boolean = False
 
-  For Each cls In System.Environment.GetCommandLineArgs()
-   If cls = z1AppId Then
-    isl = True
+  For Each qArg In System.Environment.GetCommandLineArgs()
+   If qArg = z1AppId Then
+    bFlg = True
    End If
   Next
 
-  If isl Then
+  If bFlg Then
    Application.EnableVisualStyles()
-   Dim ccx As New TimeSyncDialog()
-   ccx.Cursor = Cursors.WaitCursor
-   ccx.ShowDialog()
-   ccx.Dispose()
+   Dim frmTme As New TimeSyncDialog()
+   frmTme.Cursor = Cursors.WaitCursor
+   frmTme.ShowDialog()
+   frmTme.Dispose()
   End If
 
   Application.Exit()

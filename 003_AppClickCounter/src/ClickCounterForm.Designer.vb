@@ -84,7 +84,7 @@ Partial Class ClickCounterForm
         'LogoPicture
         '
         Me.LogoPicture.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.LogoPicture.Image = CType(resources.GetObject("PicClk1.Image"), System.Drawing.Image)
+        Me.LogoPicture.Image = CType(resources.GetObject("LogoPicture.Image"), System.Drawing.Image)
         Me.LogoPicture.Location = New System.Drawing.Point(23, 11)
         Me.LogoPicture.Name = "LogoPicture"
         Me.LogoPicture.Size = New System.Drawing.Size(36, 36)

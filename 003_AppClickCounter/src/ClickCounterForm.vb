@@ -6,12 +6,12 @@ Public Class ClickCounterForm
     Dim n2Cnt1 As Integer = 0
     Dim n2Cnt2 As Integer = 0
 
-    Private Sub clk1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub ClickCounterForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         FormHelper.a_FrmHid(Me, True)
         aClk_Prp()
     End Sub
 
-    Private Sub clk1_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub ClickCounterForm_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         BtnClo1.Focus()
         FormHelper.a_FrmCtr(Me, False)
         Cursor = Cursors.Default
@@ -59,7 +59,7 @@ Public Class ClickCounterForm
         aClk_Tme("BtnRst2")
     End Sub
 
-    Private Sub PicClk1_Click(sender As Object, e As EventArgs) _
+    Private Sub LogoPicture_Click(sender As Object, e As EventArgs) _
         Handles LogoPicture.Click
         FormHelper.a_HidVer("『マルチクリック番５』", "5.0.0.01.a")
     End Sub

@@ -1,4 +1,3 @@
-using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
 using System;
 using System.ComponentModel;
@@ -260,12 +259,12 @@ namespace MultiClickPad
             {
                 // 起動時引数 ：
                 // ダブルクリックで起動された場合は 値 が返らない
-                if (Operators.CompareString(sArgs[nCnt], z1AppId, false) == 0)
+                if (sArgs[nCnt] == z1AppId)
                 {
                     // 起動時引数 mcb5 発見
                     bFlg = true;
                 }
-                checked { nCnt++; }
+                nCnt++;
             }
             if (!bFlg)
             {

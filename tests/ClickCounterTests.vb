@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports App.ClickCounter
 
-' J8, J9: the click-test window
+' The click-test window
 Public Class ClickCounterTests
 
     <Fact>

@@ -1,4 +1,4 @@
-' J5, J6: the pad saves its pattern as the program setting mcb5 / x34 / clk
+' The pad saves its pattern as the program setting mcb5 / x34 / clk
 Public Class PadTests
 
     ' Shown closes the pad of a program started without mcb5, as this test host is;

@@ -1,4 +1,4 @@
-' J1, J4, J7: each part started as its README command starts it
+' Each part started as its README command starts it
 Public Class StartTests
 
     <Fact>

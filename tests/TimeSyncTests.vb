@@ -1,4 +1,4 @@
-' J2, J3: the time-sync dialog's two server buttons
+' The time-sync dialog's two server buttons
 Public Class TimeSyncTests
 
     Private Shared Function ShownDialog() As MultiClickApp.TimeSyncDialog
